@@ -418,6 +418,7 @@ z0:
                 ma = 0
                 shoot = 0
 
+                setstyles()
                 rd.Close()
                 fs.Close()
 

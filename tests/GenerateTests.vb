@@ -46,6 +46,17 @@ Public Class GenerateTests
     End Sub
 
     <Fact()>
+    Public Sub DivaAfterAStyledWrestlerExportsStyleWord0()
+        OnOwnThread(Sub()
+                        Dim form As Form1 = ShownForm1()
+                        form.ComboBox2.SelectedItem = "Luchador"
+                        Assert.NotEqual("0", Generate(form)(Styles).Trim())
+                        form.ComboBox2.SelectedItem = "Diva"
+                        Assert.Equal(" 0", Generate(form)(Styles))
+                    End Sub)
+    End Sub
+
+    <Fact()>
     Public Sub CancelWritesNothing()
         OnOwnThread(Sub() Assert.Null(Generate(ShownForm1(), False)))
     End Sub
