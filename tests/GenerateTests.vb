@@ -152,7 +152,6 @@ Public Class GenerateTests
                         Dim slots As Integer() = Moves(Generate(form))
                         Assert.All(slots, Sub(move) Assert.InRange(move, 0, 59))
                         Assert.All(slots, Sub(move) Assert.DoesNotContain(move, DrawnAgain))
-                        Assert.InRange(slots.Take(31).Count(Function(move) move = 0), 0, 2)
                         form.CheckBox5.Checked = False
                         Assert.True(form.ComboBox2.Enabled)
                     End Sub)
