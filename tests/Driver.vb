@@ -5,7 +5,7 @@ Module Driver
 
     ''' <summary>
     ''' Runs body on a new STA thread: My.Forms keeps one Form1 and one Dialog1 per thread, so
-    ''' each test starts from forms as the program creates them.
+    ''' each test starts from forms as the program creates them; one still running after a minute fails.
     ''' </summary>
     Public Sub OnOwnThread(ByVal body As Action)
         Dim failure As Exception = Nothing
@@ -17,8 +17,9 @@ Module Driver
                                                End Try
                                            End Sub)
         thread.SetApartmentState(Threading.ApartmentState.STA)
+        thread.IsBackground = True
         thread.Start()
-        thread.Join()
+        Assert.True(thread.Join(60000), "The test was still running after a minute.")
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 

@@ -9,7 +9,9 @@ Public Class StartTests
                                    RemoveHandler Application.Idle, look
                                    Dim form As Form1 = My.MyProject.Forms.Form1
                                    seen = String.Join("|", form.Text, form.Visible, form.ComboBox1.Text, form.ComboBox2.Text, form.ComboBox3.Text)
-                                   form.Close()
+                                   For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       open.Close()
+                                   Next open
                                End Sub
                         AddHandler Application.Idle, look
                         My.MyProject.Application.Run(New String() {})
