@@ -131,8 +131,30 @@ Public Class Form1
             setname()
         End If
 
-        ' With Jobber checked no finisher, combo, corner move, taunt or nickname is rolled.
+        ' With Jobber checked no finisher, combo, corner move, taunt or nickname is rolled, and the
+        ' last wrestler's are cleared so that none of them is exported again.
         If CheckBox4.Checked = True Then
+            Finisher = ""
+            f1 = 0
+            f2 = 0
+            f3 = 0
+            smove = 0
+            tot = 0
+            oor = 0
+            bwr = 0
+            maxw = 0
+            oom = 0
+            oot = 0
+            wcs = ""
+            wc = 0
+            sufu = 0
+            cme = 0
+            cm1 = 0
+            cm2 = 0
+            cm3 = 0
+            crme = 0
+            setflag1()
+            setflag2()
         Else
             Setfinisher()
             setcombos()
@@ -1669,6 +1691,9 @@ z2:
                 comfs.Close()
 
             Case "no"
+                sufu = 0
+                cme = 0
+                setflag2()
 
 
         End Select
@@ -1706,6 +1731,11 @@ z2:
                 comfs.Close()
 
             Case "no"
+                cm1 = 0
+                cm2 = 0
+                cm3 = 0
+                crme = 0
+                setflag2()
 
 
         End Select

@@ -6,7 +6,8 @@ Public Class GenerateTests
     ' Line numbers in the export, counted from 0.
     Const WrestlerName As Integer = 5, Abbreviation As Integer = 6, FirstMove As Integer = 7, Finisher As Integer = 57
     Const Workrate As Integer = 61, Push As Integer = 62, Charisma As Integer = 63, Stamina As Integer = 69
-    Const Weight As Integer = 71, Flag1 As Integer = 72, Taunt As Integer = 77, Nickname As Integer = 82
+    Const Weight As Integer = 71, Flag1 As Integer = 72, Flag2 As Integer = 74, Combo As Integer = 75, Taunt As Integer = 77
+    Const CornerMoves As Integer = 79, Nickname As Integer = 82
     Const Gender As Integer = 83, Hometown As Integer = 84, Height As Integer = 85, Styles As Integer = 94
 
     ReadOnly DrawnAgain As Integer() = {47, 279, 278, 307, 86, 45, 48, 22, 51, 280, 52}
@@ -99,6 +100,7 @@ Public Class GenerateTests
     Public Sub JobberKeepsToTheJobberTemplateAndCeilings()
         OnOwnThread(Sub()
                         Dim form As Form1 = ShownForm1()
+                        Generate(form)
                         form.CheckBox4.Checked = True
                         Assert.Equal("Jobber", form.ComboBox2.SelectedItem)
                         Dim export As String() = Generate(form)
@@ -108,8 +110,26 @@ Public Class GenerateTests
                         Assert.InRange(CInt(export(Charisma)), 40, 58)
                         Assert.InRange(CInt(export(Stamina)), 40, 78)
                         Assert.Equal({"", "", ""}, {export(Finisher), export(Taunt), export(Nickname)})
+                        ' Nor the last wrestler's finisher values, special move, combo, corner moves or their flag bits.
+                        Assert.All(export.Skip(Finisher + 1).Take(3).Concat({export(Stamina + 1), export(Combo)}).Concat(export.Skip(CornerMoves).Take(3)), Sub(line) Assert.Equal(" 0", line))
+                        Assert.Equal(0, CInt(export(Flag1)) And (2 Or 8 Or 16 Or 480 Or 512 Or 1024))
+                        Assert.Equal(0, CInt(export(Flag2)) And (4 Or 256 Or 65536))
                         form.CheckBox4.Checked = False
                         Assert.Equal("Random", form.ComboBox2.SelectedItem)
+                    End Sub)
+    End Sub
+
+    <Fact()>
+    Public Sub ComboAndCornerRollsThatAnswerNoExportNoneOfAnEarlierWrestlers()
+        OnOwnThread(Sub()
+                        Dim form As Form1 = ShownForm1()
+                        Dim rolls As String()() = Enumerable.Range(1, 40).Select(Function(roll) Generate(form)).ToArray()
+                        ' Flag2's bit, first line and line count of the combo, then of the corner moves.
+                        For Each part As Integer() In {New Integer() {4, Combo, 1}, New Integer() {65536, CornerMoves, 3}}
+                            Dim lines As Func(Of String(), IEnumerable(Of String)) = Function(export) export.Skip(part(1)).Take(part(2))
+                            Dim firstWith As Integer = Array.FindIndex(rolls, Function(export) lines(export).Any(Function(line) line <> " 0"))
+                            Assert.Contains(rolls.Skip(firstWith + 1), Function(export) (CInt(export(Flag2)) And part(0)) = 0 AndAlso lines(export).All(Function(line) line = " 0"))
+                        Next part
                     End Sub)
     End Sub
 
