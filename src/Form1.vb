@@ -856,6 +856,8 @@ z2:
                 temp = rd2.ReadLine()
             Next x
             lastname = temp
+            rd.Close()
+            rd2.Close()
 
             wname = firstname + " " + lastname
             ' firstname must not be empty, or Chars(0) throws IndexOutOfRangeException; "Jack
@@ -933,6 +935,8 @@ z2:
                 temp = rd2.ReadLine()
             Next x
             lastname = temp
+            rd.Close()
+            rd2.Close()
 
             wname = firstname + " " + lastname
             abbreviation = (firstname.Chars(0).ToString() & ". " & lastname)
@@ -1483,6 +1487,8 @@ z2:
             temp = rd2.ReadLine()
         Next x
         lastname = temp
+        rd.Close()
+        rd2.Close()
         wname = firstname + " " + lastname
         abbreviation = (firstname.Chars(0).ToString() & ". " & lastname)
 
@@ -1513,6 +1519,8 @@ z2:
             temp = rd2.ReadLine()
         Next x
         lastname = temp
+        rd.Close()
+        rd2.Close()
         wname = firstname + " " + lastname
         abbreviation = (firstname.Chars(0).ToString() & ". " & lastname)
     End Sub
