@@ -1491,6 +1491,8 @@ z2:
         rd2.Close()
         wname = firstname + " " + lastname
         abbreviation = (firstname.Chars(0).ToString() & ". " & lastname)
+        ' A gimmick name has no nationality, so no hometown.
+        hometown = ""
 
     End Sub
     Sub gimmicknamefem()
@@ -1523,6 +1525,8 @@ z2:
         rd2.Close()
         wname = firstname + " " + lastname
         abbreviation = (firstname.Chars(0).ToString() & ". " & lastname)
+        ' A gimmick name has no nationality, so no hometown.
+        hometown = ""
     End Sub
 
     Sub Setfinisher()

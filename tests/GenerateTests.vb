@@ -81,16 +81,17 @@ Public Class GenerateTests
     End Sub
 
     <Fact()>
-    Public Sub GimmickedTakesAGimmickNameAndNoNickname()
+    Public Sub GimmickedTakesAGimmickNameAndNoNicknameOrHometown()
         OnOwnThread(Sub()
                         Dim form As Form1 = ShownForm1()
+                        Assert.NotEqual("", Generate(form)(Hometown))
                         form.CheckBox3.Checked = True
                         For roll As Integer = 1 To 5
                             Dim export As String() = Generate(form)
                             Dim name As String() = export(WrestlerName).Split(" "c)
                             Assert.Contains(name(0), Entries("Names", "gimmick1.dat"))
                             Assert.Contains(name(1), Entries("Names", "gimmick2.dat"))
-                            Assert.Equal("", export(Nickname))
+                            Assert.Equal({"", ""}, {export(Nickname), export(Hometown)})
                             Assert.StartsWith("Name: " & export(WrestlerName) & vbCrLf, My.MyProject.Forms.Dialog1.Label1.Text)
                         Next roll
                     End Sub)
