@@ -308,7 +308,7 @@ Public Class Form1
 
         ' Same bit layout as the flag words; tech and power at 1 with the rest at 0 give 2 + 8 =
         ' 10.
-        wrestlerstyles = dc + (2 * tech) + (4 * hifly) + (8 * power) + (16 * wrest) + (32 * heel) + (64 * old) + (128 * ma) + (256 * shoot)
+        wrestlerstyles = brawler + (2 * tech) + (4 * hifly) + (8 * power) + (16 * wrest) + (32 * heel) + (64 * old) + (128 * ma) + (256 * shoot)
 
     End Sub
 

@@ -151,8 +151,10 @@ Public Class GenerateTests
                         Dim form As Form1 = ShownForm1()
                         form.ComboBox2.SelectedItem = "Brawler"
                         form.CheckBox6.Checked = True
-                        Dim slots As Integer() = Moves(Generate(form))
+                        Dim export As String() = Generate(form)
+                        Dim slots As Integer() = Moves(export)
                         Dim brawler As Integer() = Template("Brawler")
+                        Assert.Equal(1, CInt(export(Styles)) And 1)
                         Assert.Equal(brawler.Take(39), slots.Take(39))
                         Assert.NotEqual(brawler.Skip(39).Take(2), slots.Skip(39).Take(2))
                         Assert.Equal(brawler(49), slots(49))
