@@ -118,6 +118,28 @@ Public Class Form1
     ''' exported flags come from the last such call.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' The finisher, taunt, combo and corner moves are cleared first, so a wrestler that rolls
+        ' none of them, a Jobber or a no to the combo or corner roll, exports none of the last
+        ' wrestler's; the setflag calls below and in the subs rebuild the flag words from them.
+        Finisher = ""
+        f1 = 0
+        f2 = 0
+        f3 = 0
+        smove = 0
+        tot = 0
+        oor = 0
+        bwr = 0
+        maxw = 0
+        oom = 0
+        oot = 0
+        wcs = ""
+        wc = 0
+        sufu = 0
+        cme = 0
+        cm1 = 0
+        cm2 = 0
+        cm3 = 0
+        crme = 0
         setstats()
         setflag1()
         setflag2()
@@ -131,30 +153,8 @@ Public Class Form1
             setname()
         End If
 
-        ' With Jobber checked no finisher, combo, corner move, taunt or nickname is rolled, and the
-        ' last wrestler's are cleared so that none of them is exported again.
+        ' With Jobber checked no finisher, combo, corner move, taunt or nickname is rolled.
         If CheckBox4.Checked = True Then
-            Finisher = ""
-            f1 = 0
-            f2 = 0
-            f3 = 0
-            smove = 0
-            tot = 0
-            oor = 0
-            bwr = 0
-            maxw = 0
-            oom = 0
-            oot = 0
-            wcs = ""
-            wc = 0
-            sufu = 0
-            cme = 0
-            cm1 = 0
-            cm2 = 0
-            cm3 = 0
-            crme = 0
-            setflag1()
-            setflag2()
         Else
             Setfinisher()
             setcombos()
@@ -1703,9 +1703,6 @@ z2:
                 comfs.Close()
 
             Case "no"
-                sufu = 0
-                cme = 0
-                setflag2()
 
 
         End Select
@@ -1743,11 +1740,6 @@ z2:
                 comfs.Close()
 
             Case "no"
-                cm1 = 0
-                cm2 = 0
-                cm3 = 0
-                crme = 0
-                setflag2()
 
 
         End Select
