@@ -321,7 +321,6 @@ Public Class Form1
             m.SetValue(c, z)
         Next z
 
-        Dim mc As Integer
         ' Cases match the lowercased ComboBox2 text, so a new template needs an item in the
         ' designer list and a Case spelled here in lower case; unmatched text falls to Case Else.
         Select Case ComboBox2.SelectedItem.ToString.ToLower
@@ -398,7 +397,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Brawler.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -423,7 +421,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Diva.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -449,7 +446,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Jobber.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -475,7 +471,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Joshi.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -502,7 +497,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Lightweight.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -527,7 +521,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Luchador.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -552,7 +545,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Powerhouse.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -577,7 +569,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Puroresu.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -602,7 +593,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Standard.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -627,7 +617,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Super Junior.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -652,7 +641,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Technician.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -678,7 +666,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Hardcore.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -704,7 +691,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Shooter.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -730,7 +716,6 @@ z0:
                 Dim fs As New System.IO.FileStream(Application.StartupPath + "\Templates\Womens.rwt", IO.FileMode.Open, IO.FileAccess.Read)
                 Dim rd As New System.IO.StreamReader(fs)
                 Dim num As Integer
-                Dim header As String
 
                 For i = 0 To 49
                     num = rd.ReadLine
@@ -837,7 +822,6 @@ z2:
             Dim fs2 As New System.IO.FileStream(Application.StartupPath & "\Names\" & nationality & "2.dat", IO.FileMode.Open, IO.FileAccess.Read)
             Dim rd As New System.IO.StreamReader(fs)
             Dim rd2 As New System.IO.StreamReader(fs2)
-            Dim num As Integer
             Dim num2 As Integer
             Dim temp As String
 
@@ -916,7 +900,6 @@ z2:
             Dim fs2 As New System.IO.FileStream(Application.StartupPath & "\Names\" & nationality & "2.dat", IO.FileMode.Open, IO.FileAccess.Read)
             Dim rd As New System.IO.StreamReader(fs)
             Dim rd2 As New System.IO.StreamReader(fs2)
-            Dim num As Integer
             Dim num2 As Integer
             Dim temp As String
 
@@ -992,7 +975,6 @@ z2:
         soc = PickOne(0, 1)
 
         Dim rando = New Random()
-        Dim feetnum As Integer
         Dim inchnum As Integer
         Dim numoffeet As Integer
 
@@ -1467,7 +1449,6 @@ z2:
         Dim fs2 As New System.IO.FileStream(Application.StartupPath & "\Names\gimmick2.dat", IO.FileMode.Open, IO.FileAccess.Read)
         Dim rd As New System.IO.StreamReader(fs)
         Dim rd2 As New System.IO.StreamReader(fs2)
-        Dim num As Integer
         Dim num2 As Integer
         Dim temp As String
 
@@ -1501,7 +1482,6 @@ z2:
         Dim fs2 As New System.IO.FileStream(Application.StartupPath & "\Names\gimmick2fem.dat", IO.FileMode.Open, IO.FileAccess.Read)
         Dim rd As New System.IO.StreamReader(fs)
         Dim rd2 As New System.IO.StreamReader(fs2)
-        Dim num As Integer
         Dim num2 As Integer
         Dim temp As String
 
@@ -1601,7 +1581,6 @@ z2:
         End Select
         Dim finalcrowdstring As String
         Dim finalcrowdstring2 As String
-        Dim word As String
         Dim randg As String
         Dim randg2 As String
 
