@@ -317,8 +317,7 @@ Public Class Form1
         ' Every slot is zeroed first, so slots a template or random fill leaves unwritten export
         ' as 0 instead of carrying the previous wrestler's moves.
         For z = 0 To 49
-            Dim c As Integer = 0
-            m.SetValue(c, z)
+            m.SetValue(0, z)
         Next z
 
         ' Cases match the lowercased ComboBox2 text, so a new template needs an item in the
