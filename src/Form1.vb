@@ -52,7 +52,6 @@ Public Class Form1
     Dim dive5 As Integer
 
     Dim wrestlerstyles As Integer = 0
-    Dim dc As Integer
     Dim tech As Integer
     Dim brawler As Integer
     Dim hifly As Integer
